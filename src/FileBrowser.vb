@@ -1,0 +1,100 @@
+Imports System.Diagnostics.Process
+''' <summary>
+''' Each side button clears the generated grid and refills the window with one button per entry, all
+''' named FileBrowser.
+''' </summary>
+Public Class FileBrowser
+    Private Desktop As New Desktop
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        ' All buttons named FileBrowser come off the form first, so a new grid replaces the one
+        ' shown instead of stacking on it.
+        For Each btn As Button In Desktop.DynamicControls
+            If btn.Name = "FileBrowser" Then
+                Me.Controls.Remove(btn)
+            End If
+        Next
+        For Each btn As Button In Desktop.DynamicControls
+            If btn.Name = "FileBrowser" Then
+                Desktop.DynamicControls.Remove(btn)
+                Exit For
+            End If
+        Next
+
+
+        Dim uproflocation As String = Environment.GetEnvironmentVariable("USERPROFILE") & "\Desktop"
+        Dim allpathlocation As String = Environment.GetEnvironmentVariable("ALLUSERSPROFILE") & "\Start Menu"
+        ' GetDirectories throws if this Programs folder is missing, ending the click with no new
+        ' grid.
+        Dim objDirectories As New IO.DirectoryInfo(allpathlocation & "\Programs")
+        Dim objDirectory As IO.DirectoryInfo
+        '### Filebrowser Interface system  ###
+        Dim Y4Desktop As Integer = 140
+        Dim X4desktop As Integer = 17
+        'INIT AMBIANCE FILEBROWSER FOR STARTMENU FILES IN DESKTOP
+        For Each objDirectory In objDirectories.GetDirectories
+
+            Dim Button As New Button
+            Button.BackgroundImage = My.Resources.Anonymous_Architetto____Dossier
+            Button.BackgroundImageLayout = ImageLayout.Zoom
+            Button.Text = objDirectory.Name
+            Button.Name = "FileBrowser"
+            ' Y4Desktop is the x coordinate and X4desktop the y. Rows sit at y 17, 167, 317 and
+            ' 467; when y would reach 617 it wraps to 17 and x moves from 140 to 290. AutoScroll
+            ' reaches rows past the 376 high client area.
+            Button.Location = New Point(Y4Desktop, X4desktop)
+            Button.Size = New Size(120, 100)
+            Me.Controls.Add(Button)
+            X4desktop += 150
+            If X4desktop >= 550 Then
+                X4desktop = 17
+                Y4Desktop += 150
+            End If
+            Desktop.DynamicControls.Add(Button)
+        Next
+        '### End Filebrowser Interface system end  ###
+
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        For Each btn As Button In Desktop.DynamicControls
+            If btn.Name = "FileBrowser" Then
+                Me.Controls.Remove(btn)
+            End If
+        Next
+        For Each btn As Button In Desktop.DynamicControls
+            If btn.Name = "FileBrowser" Then
+                Desktop.DynamicControls.Remove(btn)
+                Exit For
+            End If
+        Next
+
+
+        Dim uproflocation As String = Environment.GetEnvironmentVariable("USERPROFILE") & "\Desktop"
+        Dim allpathlocation As String = Environment.GetEnvironmentVariable("ALLUSERSPROFILE") & "\Start Menu"
+        Dim objDirectories As New IO.DirectoryInfo(uproflocation)
+        Dim objDirectory As IO.FileInfo
+
+        '### Filebrowser Interface system  ###
+        Dim Y4Desktop As Integer = 140
+        Dim X4desktop As Integer = 17
+        'INIT AMBIANCE FILEBROWSER FOR DESKTOP FILES
+        For Each objDirectory In objDirectories.GetFiles
+
+            Dim Button As New Button
+            Button.BackgroundImage = My.Resources.Anonymous_Architetto____Dossier
+            Button.Text = objDirectory.Name
+            Button.Name = "FileBrowser"
+            Button.Location = New Point(Y4Desktop, X4desktop)
+            Button.Size = New Size(120, 100)
+            Me.Controls.Add(Button)
+            X4desktop += 150
+            If X4desktop >= 550 Then
+                X4desktop = 17
+                Y4Desktop += 150
+            End If
+            Desktop.DynamicControls.Add(Button)
+        Next
+        '### End Filebrowser Interface system end  ###
+    End Sub
+End Class
