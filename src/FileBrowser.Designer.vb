@@ -54,7 +54,7 @@ Partial Class FileBrowser
         'Button2
         '
         Me.Button2.BackColor = System.Drawing.Color.Transparent
-        Me.Button2.BackgroundImage = My.Resources.Resources.ytknick_Computer
+        Me.Button2.BackgroundImage = My.Resources.Resources.ckim_Computer
         Me.Button2.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
         Me.Button2.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.Button2.Location = New System.Drawing.Point(7, 132)

@@ -311,7 +311,7 @@ Partial Class Window_Manager
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(255, Byte), Integer))
-        Me.BackgroundImage = My.Resources.lemmling_Simple_butterfly_wallpaper
+        Me.BackgroundImage = My.Resources.asmith_Simple_butterfly_wallpaper
         Me.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.ClientSize = New System.Drawing.Size(640, 480)
         Me.Controls.Add(Me.MenuSystem)
