@@ -45,11 +45,11 @@ Public Class Window_Manager
 
     ''' <summary>
     ''' Disposing the icon first removes it from the notification area at once. Application.Exit
-    ''' then closes forms on every desktop.
+    ''' then closes forms on every desktop, unless this close came from Application.Exit itself.
     ''' </summary>
     Private Sub Window_Manager_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         TrayIcon.Dispose()
-        Application.Exit()
+        If e.CloseReason <> CloseReason.ApplicationExitCall Then Application.Exit()
     End Sub
 
     ''' <summary>
