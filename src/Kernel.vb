@@ -346,6 +346,13 @@
         Next
     End Sub
     Private Sub Window_Closing(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs)
+        ' The program leaves the process list, so NoExistingText lets it open again.
+        For Each _proc As Process In Window_Manager.Desktop.Processes
+            If _proc.Form Is sender Then
+                Window_Manager.Desktop.Processes.Remove(_proc)
+                Exit For
+            End If
+        Next
         Select Case (Window_Manager.Desktop.CurrentDesktop)
             Case 1
 

@@ -33,6 +33,14 @@ Friend Module Shell
         If showDesktop Then Forms.Window_Manager.Show()
     End Sub
 
+    ''' <summary>
+    ''' Clicks a menu item that posts a program, then ticks Process_Timer, which hands it to Kernel.
+    ''' </summary>
+    Public Sub Open(ByVal item As ToolStripMenuItem)
+        item.PerformClick()
+        Tick(Forms.Init, "Process_Timer_Tick")
+    End Sub
+
     Public Sub Tick(ByVal target As Object, ByVal handler As String)
         target.GetType().GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, New Object() {target, EventArgs.Empty})
     End Sub
