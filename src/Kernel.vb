@@ -70,7 +70,6 @@
 
                 _newproc.Desktop = Window_Manager.Desktop.CurrentDesktop
 
-                Window_Manager.Desktop.Processes.Add(_newproc)
                 Select Case (Window_Manager.Desktop.CurrentDesktop)
                     Case 1
                         Window_Manager.DesktopOne.ProgramCount += 1
@@ -139,6 +138,7 @@
                         Window_Manager.DesktopFour.DesktopTop = Window_Manager.DesktopFour.DesktopTop + _Btn.Height + 10
                         Window_Manager.DesktopFour.DynamicControls.Add(_Btn)
                 End Select
+                Window_Manager.Desktop.Processes.Add(_newproc)
                 _Btn.Left = 10
                 ' The text doubles as the lookup key for MaxWindow, which uses the part before the
                 ' first dot as the process name.
@@ -253,7 +253,6 @@
                 _Btn.Name = _newproc.Form.Name
                 _Btn.Size = New System.Drawing.Size(56, 56)
                 _newproc.Desktop = Window_Manager.Desktop.CurrentDesktop
-                Window_Manager.Desktop.Processes.Add(_newproc)
                 Select Case (Window_Manager.Desktop.CurrentDesktop)
                     Case 1
                         Window_Manager.DesktopOne.ProgramCount += 1
@@ -329,6 +328,7 @@
                         Window_Manager.DesktopFour.DesktopTop = Window_Manager.DesktopFour.DesktopTop + _Btn.Height + 10
                         Window_Manager.DesktopFour.DynamicControls.Add(_Btn)
                 End Select
+                Window_Manager.Desktop.Processes.Add(_newproc)
                 _Btn.Left = 10
                 _Btn.Text = _newproc.Form.Text
                 Window_Manager.Controls.Add(_Btn)
