@@ -15,7 +15,68 @@ Public Class DesktopTests
 
         Forms.Window_Manager.Close()
         firstOpen.Dispose()
+        ' Takes the quit message that Application.Exit posted, so later message boxes still wait.
+        Application.DoEvents()
 
         Assert.Equal(1, exits)
+    End Sub
+
+    <Fact>
+    Public Sub Switching_desktops_hides_a_program_and_shows_it_again_on_its_own_desktop()
+        Fresh()
+        Dim desktop = Forms.Window_Manager
+        Open(desktop.LockToolStripMenuItem)
+        Dim button As Button = desktop.DesktopOne.DynamicControls(0)
+        button.PerformClick()
+        button.PerformClick()
+
+        desktop.DesktopTwoToolStripMenuItem.PerformClick()
+        Assert.False(button.Visible)
+        Assert.False(Forms.Lock.Visible)
+
+        desktop.DesktopOneToolStripMenuItem.PerformClick()
+        Assert.True(button.Visible)
+        Assert.True(Forms.Lock.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub A_background_item_sets_the_desktop_background()
+        Fresh()
+        Dim before = Forms.Window_Manager.BackgroundImage
+        Forms.Window_Manager.FishToolStripMenuItem.PerformClick()
+        Assert.IsType(Of Bitmap)(Forms.Window_Manager.BackgroundImage)
+        Assert.NotSame(before, Forms.Window_Manager.BackgroundImage)
+    End Sub
+
+    <Fact>
+    Public Sub Credits_item_shows_the_credits()
+        Fresh()
+        Forms.Window_Manager.CreditsToolStripMenuItem.PerformClick()
+        Assert.True(Forms.Credits.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub Max_takes_the_border_away()
+        Fresh()
+        Forms.Window_Manager.MaxToolStripMenuItem.PerformClick()
+        Assert.Equal(FormBorderStyle.None, Forms.Window_Manager.FormBorderStyle)
+    End Sub
+
+    <Fact>
+    Public Sub Minimizing_puts_the_desktop_in_the_tray_and_a_tray_click_restores_it()
+        Fresh(showDesktop:=False)
+        Dim desktop = Forms.Window_Manager
+        Dim hidden = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        Dim tray = CType(GetType(Window_Manager).GetField("TrayIcon", hidden).GetValue(desktop), NotifyIcon)
+        ' Xvfb has no window manager to iconify a shown window, so the resize that minimizing
+        ' brings is raised here on a window not yet shown.
+        desktop.WindowState = FormWindowState.Minimized
+        GetType(Form).GetMethod("OnResize", hidden).Invoke(desktop, New Object() {EventArgs.Empty})
+        Assert.True(tray.Visible)
+
+        Tick(desktop, "TrayClick")
+        Assert.False(tray.Visible)
+        Assert.Equal(FormWindowState.Normal, desktop.WindowState)
+        Assert.True(desktop.ShowInTaskbar)
     End Sub
 End Class

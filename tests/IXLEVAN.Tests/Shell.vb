@@ -34,6 +34,22 @@ Friend Module Shell
     End Sub
 
     ''' <summary>
+    ''' After Fresh(showDesktop:=False), shows Init and runs its eight boot steps, each an Init_Timer tick then a Process_Timer tick,
+    ''' with the real timers stopped.
+    ''' </summary>
+    Public Function Boot() As Init
+        Dim init = Forms.Init
+        init.Show()
+        For steps As Integer = 1 To 8
+            init.Init_Timer.Stop()
+            Tick(init, "INIT_Tick")
+            init.Process_Timer.Stop()
+            Tick(init, "Process_Timer_Tick")
+        Next
+        Return init
+    End Function
+
+    ''' <summary>
     ''' Clicks a menu item that posts a program, then ticks Process_Timer, which hands it to Kernel.
     ''' </summary>
     Public Sub Open(ByVal item As ToolStripMenuItem)
