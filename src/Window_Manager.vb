@@ -454,7 +454,7 @@ Public Class Window_Manager
         'This sub will detect closed apps ran by the CEK
         Dim ButtonTop_Counter As Integer = 0
         Dim word() As String = Nothing
-        Dim Exist As String = False
+        Dim Exist As Boolean = False
         For Each btn As Button In Desktop.DynamicControls
 
             word = btn.Text.Split(".")
