@@ -44,7 +44,6 @@ Public Class BootTests
         Dim titles = Answering(DialogResult.OK, Sub()
                                                     init = Boot()
                                                 End Sub)
-        IXLEVAN.My.MySettings.Default.Reload()
 
         Assert.Contains("Checking for Internet connectivity...", init.txt_INIT.Text)
         Assert.Contains("Error 301 Occurred.", init.txt_INIT.Text)
