@@ -12,6 +12,10 @@ Namespace My
 
         Private Shared Sub AutoSaveSettings(ByVal sender As Global.System.Object, ByVal e As Global.System.EventArgs)
             If My.Application.SaveMySettingsOnExit Then
+                ' Mono saves a setting that was never set as empty, so each is set to itself first.
+                For Each setting As Global.System.Configuration.SettingsProperty In My.Settings.Properties
+                    My.Settings(setting.Name) = My.Settings(setting.Name)
+                Next
                 My.Settings.Save()
             End If
         End Sub

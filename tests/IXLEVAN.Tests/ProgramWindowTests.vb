@@ -110,4 +110,22 @@ Public Class ProgramWindowTests
         End While
         Assert.Equal(200, options.Height)
     End Sub
+
+    <Fact>
+    Public Sub Settings_saved_at_shutdown_are_there_on_the_next_start()
+        Fresh()
+        Dim settings = IXLEVAN.My.MySettings.Default
+        Dim shutDown = Sub() GetType(ApplicationServices.WindowsFormsApplicationBase).GetMethod("OnShutdown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(IXLEVAN.My.MyProject.Application, Nothing)
+        settings.password = "kept"
+        Try
+            shutDown()
+            settings.Reload()
+            Assert.Equal("kept", settings.password)
+            Assert.Equal("Default", settings.ID_Select)
+            Assert.Equal("INIT", settings.System_auth)
+        Finally
+            settings.password = ""
+            shutDown()
+        End Try
+    End Sub
 End Class
