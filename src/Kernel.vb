@@ -346,6 +346,8 @@
         Next
     End Sub
     Private Sub Window_Closing(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs)
+        ' Under Mono, Application.Exit disposes the desktop before it closes the programs' windows.
+        If Application.OpenForms("Window_Manager") Is Nothing Then Exit Sub
         ' The program leaves the process list, so NoExistingText lets it open again.
         For Each _proc As Process In Window_Manager.Desktop.Processes
             If _proc.Form Is sender Then

@@ -1,7 +1,7 @@
 Public Class DesktopTests
 
     <Fact>
-    Public Sub Closing_the_desktop_calls_Application_Exit_once()
+    Public Sub Closing_the_desktop_calls_Application_Exit_once_and_closes_its_programs()
         Fresh(showDesktop:=False)
         ' Shown first, so Application.Exit raises its FormClosing before the desktop's.
         Dim firstOpen As New Form
@@ -11,14 +11,17 @@ Public Class DesktopTests
                                               If exits > 1 Then Throw New InvalidOperationException("Application.Exit called again")
                                           End Sub
         firstOpen.Show()
-        Forms.Window_Manager.Show()
+        Dim desktop = Forms.Window_Manager
+        desktop.Show()
+        Open(desktop.StartMenuToolStripMenuItem)
 
-        Forms.Window_Manager.Close()
-        firstOpen.Dispose()
+        desktop.Close()
         ' Takes the quit message that Application.Exit posted, so later message boxes still wait.
         Application.DoEvents()
 
         Assert.Equal(1, exits)
+        Assert.True(Forms.m_FileBrowser.IsDisposed)
+        Assert.Same(desktop, Forms.m_Window_Manager)
     End Sub
 
     <Fact>
