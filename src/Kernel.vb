@@ -334,6 +334,8 @@
                 Window_Manager.Controls.Add(_Btn)
                 Window_Manager.Desktop.DynamicControls.Add(_Btn)
                 _newProc.Form.Show()
+                ' The form is shown, so its button is Azure, as Ping_Window and AlternateDesktop expect.
+                _Btn.BackColor = Color.Azure
                 ' Handling Closing lets the button column close up when the form closes.
                 AddHandler _newProc.Form.Closing, AddressOf Window_Closing
                 AddHandler _Btn.Click, AddressOf Ping_Window

@@ -30,8 +30,6 @@ Public Class DesktopTests
         Dim desktop = Forms.Window_Manager
         Open(desktop.LockToolStripMenuItem)
         Dim button As Button = desktop.DesktopOne.DynamicControls(0)
-        button.PerformClick()
-        button.PerformClick()
 
         desktop.DesktopTwoToolStripMenuItem.PerformClick()
         Assert.False(button.Visible)
