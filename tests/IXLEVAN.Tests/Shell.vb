@@ -34,8 +34,8 @@ Friend Module Shell
     End Sub
 
     ''' <summary>
-    ''' After Fresh(showDesktop:=False), shows Init and runs its eight boot steps, each an Init_Timer tick then a Process_Timer tick,
-    ''' with the real timers stopped.
+    ''' After Fresh(showDesktop:=False), shows Init and runs its eight boot steps, each an Init_Timer
+    ''' tick then a Process_Timer tick, with the real timers stopped.
     ''' </summary>
     Public Function Boot() As Init
         Dim init = Forms.Init
