@@ -31,7 +31,7 @@ Public Class Init
             counter = "Two"
         ElseIf counter = "Two" Then
             Dim rnd_int As New Random()
-            Dim display_message As Integer = rnd_int.Next(0, 4)
+            Dim display_message As Integer = rnd_int.Next(0, 5)
             Select Case display_message
                 Case 0
                     txt_INIT.AppendText(":Help! I am stuck in the lab coding for pizza!" & vbNewLine)
