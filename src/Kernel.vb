@@ -388,6 +388,7 @@
                 For Each _mybutton As System.Windows.Forms.Button In Window_Manager.DesktopOne.DynamicControls
                     If _mybutton.Name = sender.name Then
                         Window_Manager.DesktopOne.DynamicControls.Remove(_mybutton)
+                        Window_Manager.DesktopOne.DynamicForms.Remove(sender)
                         Window_Manager.DesktopOne.ProgramCount -= 1
                         Window_Manager.Controls.Remove(_mybutton)
                         Window_Manager.Desktop.DynamicControls.Remove(_mybutton)
@@ -410,6 +411,7 @@
                 For Each _mybutton As System.Windows.Forms.Button In Window_Manager.DesktopTwo.DynamicControls
                     If _mybutton.Name = sender.name Then
                         Window_Manager.DesktopTwo.DynamicControls.Remove(_mybutton)
+                        Window_Manager.DesktopTwo.DynamicForms.Remove(sender)
                         Window_Manager.DesktopTwo.ProgramCount -= 1
                         Window_Manager.Controls.Remove(_mybutton)
                         Window_Manager.Desktop.DynamicControls.Remove(_mybutton)
@@ -431,6 +433,7 @@
                 For Each _mybutton As System.Windows.Forms.Button In Window_Manager.DesktopThree.DynamicControls
                     If _mybutton.Name = sender.name Then
                         Window_Manager.DesktopThree.DynamicControls.Remove(_mybutton)
+                        Window_Manager.DesktopThree.DynamicForms.Remove(sender)
                         Window_Manager.DesktopThree.ProgramCount -= 1
                         Window_Manager.Controls.Remove(_mybutton)
                         Window_Manager.Desktop.DynamicControls.Remove(_mybutton)
@@ -452,6 +455,7 @@
                 For Each _mybutton As System.Windows.Forms.Button In Window_Manager.DesktopFour.DynamicControls
                     If _mybutton.Name = sender.name Then
                         Window_Manager.DesktopFour.DynamicControls.Remove(_mybutton)
+                        Window_Manager.DesktopFour.DynamicForms.Remove(sender)
                         Window_Manager.DesktopFour.ProgramCount -= 1
                         Window_Manager.Controls.Remove(_mybutton)
                         Window_Manager.Desktop.DynamicControls.Remove(_mybutton)

@@ -25,10 +25,14 @@ Public Class DesktopTests
     End Sub
 
     <Fact>
-    Public Sub Switching_desktops_hides_a_program_and_shows_it_again_on_its_own_desktop()
+    Public Sub Switching_desktops_hides_a_program_and_shows_it_again_once_another_has_closed()
         Fresh()
         Dim desktop = Forms.Window_Manager
         Open(desktop.LockToolStripMenuItem)
+        Open(desktop.TwitterAuthToolStripMenuItem)
+        Dim closed = Forms.Twitter_Auth
+        closed.Close()
+        Assert.DoesNotContain(closed, desktop.DesktopOne.DynamicForms.Cast(Of Form))
         Dim button As Button = desktop.DesktopOne.DynamicControls(0)
 
         desktop.DesktopTwoToolStripMenuItem.PerformClick()
