@@ -376,9 +376,9 @@
 
 
                 Next
-                ' DesktopTop takes the old Top of the last button in the column, as left in OldTop
-                ' by the pass above.
-                Window_Manager.DesktopOne.DesktopTop = OldTop
+                ' The old Top of the last button in the column, left in OldTop by the pass above, is
+                ' the next free slot. DesktopTop is kept 10 less, as OpenForm adds 10.
+                Window_Manager.DesktopOne.DesktopTop = OldTop - 10
                 ' OldTop is a field, so it must go back to 0 here, or the next close would start
                 ' shifting from the first button.
                 OldTop = 0
@@ -406,7 +406,7 @@
                     End If
                     If _mybutton.Name = sender.name Then OldTop = _mybutton.Top
                 Next
-                Window_Manager.DesktopTwo.DesktopTop = OldTop
+                Window_Manager.DesktopTwo.DesktopTop = OldTop - 10
                 OldTop = 0
                 For Each _mybutton As System.Windows.Forms.Button In Window_Manager.DesktopTwo.DynamicControls
                     If _mybutton.Name = sender.name Then
@@ -428,7 +428,7 @@
                     End If
                     If _mybutton.Name = sender.name Then OldTop = _mybutton.Top
                 Next
-                Window_Manager.DesktopThree.DesktopTop = OldTop
+                Window_Manager.DesktopThree.DesktopTop = OldTop - 10
                 OldTop = 0
                 For Each _mybutton As System.Windows.Forms.Button In Window_Manager.DesktopThree.DynamicControls
                     If _mybutton.Name = sender.name Then
@@ -450,7 +450,7 @@
                     End If
                     If _mybutton.Name = sender.name Then OldTop = _mybutton.Top
                 Next
-                Window_Manager.DesktopFour.DesktopTop = OldTop
+                Window_Manager.DesktopFour.DesktopTop = OldTop - 10
                 OldTop = 0
                 For Each _mybutton As System.Windows.Forms.Button In Window_Manager.DesktopFour.DynamicControls
                     If _mybutton.Name = sender.name Then

@@ -477,8 +477,9 @@ Public Class Window_Manager
                     Case Is = 1
                         ' Shifts every button after the first ExistingApp up by one slot. Example:
                         ' tops 30, 60, 90 with ExistingApp at 30 leaves the others at 30 and 60,
-                        ' and the counter ends at 90. That becomes DesktopTop, the next free slot.
-                        ' If this desktop has no ExistingApp, DesktopTop becomes 0.
+                        ' and the counter ends at 90, the next free slot. DesktopTop is kept 10
+                        ' less, as ExistingForm adds 10. If this desktop has no ExistingApp,
+                        ' DesktopTop becomes 0.
                         For Each B As Button In DesktopOne.DynamicControls
                             If ButtonTop_Counter > 0 Then
                                 'swap tops ...
@@ -492,7 +493,7 @@ Public Class Window_Manager
                             End If
 
                         Next
-                        DesktopOne.DesktopTop = ButtonTop_Counter
+                        DesktopOne.DesktopTop = Math.Max(ButtonTop_Counter - 10, 0)
                         ButtonTop_Counter = 0
                         For Each B As Button In DesktopOne.DynamicControls
                             If B.Name = "ExistingApp" Then
@@ -520,7 +521,7 @@ Public Class Window_Manager
                             End If
                         Next
 
-                        DesktopTwo.DesktopTop = ButtonTop_Counter
+                        DesktopTwo.DesktopTop = Math.Max(ButtonTop_Counter - 10, 0)
                         ButtonTop_Counter = 0
 
                         For Each B As Button In DesktopTwo.DynamicControls
@@ -546,7 +547,7 @@ Public Class Window_Manager
                             End If
                         Next
 
-                        DesktopThree.DesktopTop = ButtonTop_Counter
+                        DesktopThree.DesktopTop = Math.Max(ButtonTop_Counter - 10, 0)
                         ButtonTop_Counter = 0
 
                         For Each B As Button In DesktopThree.DynamicControls
@@ -572,7 +573,7 @@ Public Class Window_Manager
                             End If
                         Next
 
-                        DesktopFour.DesktopTop = ButtonTop_Counter
+                        DesktopFour.DesktopTop = Math.Max(ButtonTop_Counter - 10, 0)
                         ButtonTop_Counter = 0
 
                         For Each B As Button In DesktopFour.DynamicControls

@@ -36,7 +36,7 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
-    Public Sub Closing_a_window_closes_the_column_up()
+    Public Sub Closing_a_window_closes_the_column_up_and_frees_its_last_slot()
         Fresh()
         Dim desktop = Forms.Window_Manager
         Open(desktop.LockToolStripMenuItem)
@@ -49,6 +49,9 @@ Public Class ProgramTests
         Assert.Equal(76, last.Top)
         Assert.Equal(2, desktop.DesktopOne.ProgramCount)
         Assert.Equal({"Lock", "FileBrowser"}, desktop.DesktopOne.DynamicControls.Cast(Of Button).Select(Function(b) b.Text))
+
+        Open(desktop.TwitterAuthToolStripMenuItem)
+        Assert.Equal(142, desktop.DesktopOne.DynamicControls(2).Top)
     End Sub
 
     <Fact>

@@ -47,10 +47,13 @@ Public Class ProgramWindowTests
         Assert.False(Forms.RunApp.Visible)
         Dim button As Button = Assert.Single(desktop.DesktopOne.DynamicControls.Cast(Of Button))
         Assert.Equal("sleep 0.2", button.Text)
+        Assert.Equal(10, button.Top)
 
         Tick(desktop, "ExistingAppTimer_Tick")
         Assert.Empty(desktop.DesktopOne.DynamicControls)
         Assert.DoesNotContain(button, desktop.Controls.Cast(Of Control))
+        Open(desktop.LockToolStripMenuItem)
+        Assert.Equal(10, desktop.DesktopOne.DynamicControls(0).Top)
     End Sub
 
     ''' <summary>
