@@ -275,14 +275,20 @@ Public Class Window_Manager
 
     ''' <summary>
     ''' Needs write access to HKLM, so without admin rights OpenSubKey throws. If the Winlogon key
-    ''' is absent, regKey is Nothing and the next line throws.
+    ''' is absent, regKey is Nothing and reading it throws. Either way the error is shown and the
+    ''' desktop stays, with no logoff.
     ''' </summary>
     Private Sub ExitToolStripMenuItem_Click_1(ByVal sender As Object, ByVal e As EventArgs) Handles ExitToolStripMenuItem.Click
         Dim regKey As Microsoft.Win32.RegistryKey
-        regKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion\WinLogon", True)
 
         Dim myString As String
-        myString = regKey.GetValue("Shell")
+        Try
+            regKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion\WinLogon", True)
+            myString = regKey.GetValue("Shell")
+        Catch ex As Exception
+            MsgBox(ex.ToString, MsgBoxStyle.Critical, "Registry Error")
+            Exit Sub
+        End Try
 
         ' Exact, case-sensitive match. Any other value, including a missing one, counts as
         ' altered: ixlevan.exe is written back and the logoff still happens.
@@ -292,6 +298,7 @@ Public Class Window_Manager
             MsgBox("Registry has been altered", MsgBoxStyle.Critical, "Error #901")
             regKey.SetValue("Shell", "ixlevan.exe")
         End If
+        regKey.Close()
 
         ' ExitWindowsEx returns before the logoff finishes, so Close still runs. Close triggers
         ' FormClosing, which exits the application.

@@ -68,6 +68,13 @@ Public Class DesktopTests
     End Sub
 
     <Fact>
+    Public Sub Restore_Windows_and_Logoff_without_the_Winlogon_key_shows_the_error_and_keeps_the_desktop()
+        Fresh()
+        Assert.Equal({"Registry Error"}, Answering(DialogResult.OK, Sub() Forms.Window_Manager.ExitToolStripMenuItem.PerformClick()))
+        Assert.True(Forms.Window_Manager.Visible)
+    End Sub
+
+    <Fact>
     Public Sub Minimizing_puts_the_desktop_in_the_tray_and_a_tray_click_restores_it()
         Fresh(showDesktop:=False)
         Dim desktop = Forms.Window_Manager
