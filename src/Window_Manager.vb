@@ -33,12 +33,13 @@ Public Class Window_Manager
 
     ''' <summary>
     ''' The check on TrayIcon.Visible means a resize only changes state while the window is not yet
-    ''' in the tray. The icon appears only when the window is minimized.
+    ''' in the tray. The icon appears only when the window is minimized, and only then does the
+    ''' window leave the taskbar.
     ''' </summary>
     Protected Overrides Sub OnResize(ByVal e As EventArgs)
         If Not TrayIcon.Visible Then
             TrayIcon.Visible = Me.WindowState = FormWindowState.Minimized
-            Me.ShowInTaskbar = False
+            Me.ShowInTaskbar = Not TrayIcon.Visible
         End If
         MyBase.OnResize(e)
     End Sub

@@ -75,16 +75,22 @@ Public Class DesktopTests
     End Sub
 
     <Fact>
-    Public Sub Minimizing_puts_the_desktop_in_the_tray_and_a_tray_click_restores_it()
+    Public Sub Only_minimizing_takes_the_desktop_off_the_taskbar_into_the_tray_and_a_tray_click_restores_it()
         Fresh(showDesktop:=False)
         Dim desktop = Forms.Window_Manager
         Dim hidden = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
         Dim tray = CType(GetType(Window_Manager).GetField("TrayIcon", hidden).GetValue(desktop), NotifyIcon)
         ' Xvfb has no window manager to iconify a shown window, so the resize that minimizing
         ' brings is raised here on a window not yet shown.
+        Dim resize = Sub() GetType(Form).GetMethod("OnResize", hidden).Invoke(desktop, New Object() {EventArgs.Empty})
+        resize()
+        Assert.False(tray.Visible)
+        Assert.True(desktop.ShowInTaskbar)
+
         desktop.WindowState = FormWindowState.Minimized
-        GetType(Form).GetMethod("OnResize", hidden).Invoke(desktop, New Object() {EventArgs.Empty})
+        resize()
         Assert.True(tray.Visible)
+        Assert.False(desktop.ShowInTaskbar)
 
         Tick(desktop, "TrayClick")
         Assert.False(tray.Visible)
