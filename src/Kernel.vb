@@ -350,14 +350,17 @@
     Private Sub Window_Closing(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs)
         ' Under Mono, Application.Exit disposes the desktop before it closes the programs' windows.
         If Application.OpenForms("Window_Manager") Is Nothing Then Exit Sub
-        ' The program leaves the process list, so NoExistingText lets it open again.
+        ' The program leaves the process list, so NoExistingText lets it open again. Its button
+        ' leaves the desktop it was opened on, whichever desktop is current.
+        Dim ClosedDesktop As Integer = Window_Manager.Desktop.CurrentDesktop
         For Each _proc As Process In Window_Manager.Desktop.Processes
             If _proc.Form Is sender Then
+                ClosedDesktop = _proc.Desktop
                 Window_Manager.Desktop.Processes.Remove(_proc)
                 Exit For
             End If
         Next
-        Select Case (Window_Manager.Desktop.CurrentDesktop)
+        Select Case (ClosedDesktop)
             Case 1
 
                 For Each _mybutton As System.Windows.Forms.Button In Window_Manager.DesktopOne.DynamicControls

@@ -42,6 +42,14 @@ Public Class DesktopTests
         desktop.DesktopOneToolStripMenuItem.PerformClick()
         Assert.True(button.Visible)
         Assert.True(Forms.Lock.Visible)
+
+        ' A program closed while another desktop is current leaves its own desktop's column.
+        desktop.DesktopTwoToolStripMenuItem.PerformClick()
+        Forms.Lock.Close()
+        Assert.Empty(desktop.DesktopOne.DynamicControls)
+        Assert.Equal(0, desktop.DesktopOne.ProgramCount)
+        Assert.DoesNotContain(button, desktop.Controls.Cast(Of Control))
+        Assert.Equal(0, desktop.DesktopTwo.DesktopTop)
     End Sub
 
     <Fact>
