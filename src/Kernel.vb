@@ -182,6 +182,9 @@
                     For Each _btns As Button In Window_Manager.DesktopOne.DynamicControls
                         If _btns.Text = sender.Text Then
                             Window_Manager.DesktopOne.DynamicControls.Remove(_btns)
+                            Window_Manager.DesktopOne.ProgramCount -= 1
+                            Window_Manager.Controls.Remove(_btns)
+                            Window_Manager.Desktop.DynamicControls.Remove(_btns)
                             Exit Sub
                         End If
                     Next
@@ -198,6 +201,9 @@
                     For Each _btns As Button In Window_Manager.DesktopTwo.DynamicControls
                         If _btns.Text = sender.Text Then
                             Window_Manager.DesktopTwo.DynamicControls.Remove(_btns)
+                            Window_Manager.DesktopTwo.ProgramCount -= 1
+                            Window_Manager.Controls.Remove(_btns)
+                            Window_Manager.Desktop.DynamicControls.Remove(_btns)
                             Exit Sub
                         End If
                     Next
@@ -214,6 +220,9 @@
                     For Each _btns As Button In Window_Manager.DesktopThree.DynamicControls
                         If _btns.Text = sender.Text Then
                             Window_Manager.DesktopThree.DynamicControls.Remove(_btns)
+                            Window_Manager.DesktopThree.ProgramCount -= 1
+                            Window_Manager.Controls.Remove(_btns)
+                            Window_Manager.Desktop.DynamicControls.Remove(_btns)
                             Exit Sub
                         End If
                     Next
@@ -230,6 +239,9 @@
                     For Each _btns As Button In Window_Manager.DesktopFour.DynamicControls
                         If _btns.Text = sender.Text Then
                             Window_Manager.DesktopFour.DynamicControls.Remove(_btns)
+                            Window_Manager.DesktopFour.ProgramCount -= 1
+                            Window_Manager.Controls.Remove(_btns)
+                            Window_Manager.Desktop.DynamicControls.Remove(_btns)
                             Exit Sub
                         End If
                     Next

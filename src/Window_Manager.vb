@@ -467,27 +467,27 @@ Public Class Window_Manager
 
             word = btn.Text.Split(".")
 
+            Exist = False
             For Each ProcessItem As System.Diagnostics.Process In System.Diagnostics.Process.GetProcessesByName(word(0))
                 If ProcessItem.MainWindowTitle.Length > 0 Then
-                    ' The first button whose process is still running ends the whole tick, so
-                    ' later buttons are not checked until the next tick.
+                    ' A button whose process is still running stays, and the next button is
+                    ' checked.
                     Exist = True
-                    Exit Sub
+                    Exit For
                 End If
             Next
 
             ' Only buttons named "ExistingApp" are cleaned up. The compaction and removal below
-            ' act on the current desktop's list, which may not be the desktop that owns btn.
+            ' act on the list of the desktop that owns btn, whichever desktop is current.
             If Not Exist And btn.Name = "ExistingApp" Then
 
                 Dim ButtonTop_Temp As Integer
-                Select Case Desktop.CurrentDesktop
-                    Case Is = 1
-                        ' Shifts every button after the first ExistingApp up by one slot. Example:
-                        ' tops 30, 60, 90 with ExistingApp at 30 leaves the others at 30 and 60,
-                        ' and the counter ends at 90, the next free slot. DesktopTop is kept 10
-                        ' less, as ExistingForm adds 10. If this desktop has no ExistingApp,
-                        ' DesktopTop becomes 0.
+                Select Case True
+                    Case DesktopOne.DynamicControls.Contains(btn)
+                        ' Shifts every button after btn up by one slot. Example: tops 30, 60, 90
+                        ' with btn at 30 leaves the others at 30 and 60, and the counter ends at
+                        ' 90, the next free slot. DesktopTop is kept 10 less, as ExistingForm adds
+                        ' 10.
                         For Each B As Button In DesktopOne.DynamicControls
                             If ButtonTop_Counter > 0 Then
                                 'swap tops ...
@@ -496,7 +496,7 @@ Public Class Window_Manager
                                 ButtonTop_Counter = ButtonTop_Temp
                             End If
 
-                            If B.Name = "ExistingApp" Then
+                            If B Is btn Then
                                 ButtonTop_Counter = B.Top
                             End If
 
@@ -504,18 +504,17 @@ Public Class Window_Manager
                         DesktopOne.DesktopTop = Math.Max(ButtonTop_Counter - 10, 0)
                         ButtonTop_Counter = 0
                         For Each B As Button In DesktopOne.DynamicControls
-                            If B.Name = "ExistingApp" Then
+                            If B Is btn Then
                                 DesktopOne.DynamicControls.Remove(B)
                                 DesktopOne.ProgramCount -= 1
                                 Me.Controls.Remove(B)
                                 Desktop.DynamicControls.Remove(B)
                                 ' Leaving right after the removal keeps the loop from going on
-                                ' over a changed collection. Only the first ExistingApp is removed
-                                ' per tick.
+                                ' over a changed collection. Only btn is removed per tick.
                                 Exit For
                             End If
                         Next
-                    Case Is = 2
+                    Case DesktopTwo.DynamicControls.Contains(btn)
                         For Each B As Button In DesktopTwo.DynamicControls
                             If ButtonTop_Counter > 0 Then
                                 'swap tops ...
@@ -524,7 +523,7 @@ Public Class Window_Manager
                                 ButtonTop_Counter = ButtonTop_Temp
                             End If
 
-                            If B.Name = "ExistingApp" Then
+                            If B Is btn Then
                                 ButtonTop_Counter = B.Top
                             End If
                         Next
@@ -533,7 +532,7 @@ Public Class Window_Manager
                         ButtonTop_Counter = 0
 
                         For Each B As Button In DesktopTwo.DynamicControls
-                            If B.Name = "ExistingApp" Then
+                            If B Is btn Then
                                 DesktopTwo.DynamicControls.Remove(B)
                                 DesktopTwo.ProgramCount -= 1
                                 Me.Controls.Remove(B)
@@ -541,7 +540,7 @@ Public Class Window_Manager
                                 Exit For
                             End If
                         Next
-                    Case Is = 3
+                    Case DesktopThree.DynamicControls.Contains(btn)
                         For Each B As Button In DesktopThree.DynamicControls
                             If ButtonTop_Counter > 0 Then
                                 'swap tops ...
@@ -550,7 +549,7 @@ Public Class Window_Manager
                                 ButtonTop_Counter = ButtonTop_Temp
                             End If
 
-                            If B.Name = "ExistingApp" Then
+                            If B Is btn Then
                                 ButtonTop_Counter = B.Top
                             End If
                         Next
@@ -559,7 +558,7 @@ Public Class Window_Manager
                         ButtonTop_Counter = 0
 
                         For Each B As Button In DesktopThree.DynamicControls
-                            If B.Name = "ExistingApp" Then
+                            If B Is btn Then
                                 DesktopThree.DynamicControls.Remove(B)
                                 DesktopThree.ProgramCount -= 1
                                 Me.Controls.Remove(B)
@@ -567,7 +566,7 @@ Public Class Window_Manager
                                 Exit For
                             End If
                         Next
-                    Case Is = 4
+                    Case DesktopFour.DynamicControls.Contains(btn)
                         For Each B As Button In DesktopFour.DynamicControls
                             If ButtonTop_Counter > 0 Then
                                 'swap tops ...
@@ -576,7 +575,7 @@ Public Class Window_Manager
                                 ButtonTop_Counter = ButtonTop_Temp
                             End If
 
-                            If B.Name = "ExistingApp" Then
+                            If B Is btn Then
                                 ButtonTop_Counter = B.Top
                             End If
                         Next
@@ -585,7 +584,7 @@ Public Class Window_Manager
                         ButtonTop_Counter = 0
 
                         For Each B As Button In DesktopFour.DynamicControls
-                            If B.Name = "ExistingApp" Then
+                            If B Is btn Then
                                 DesktopFour.DynamicControls.Remove(B)
                                 DesktopFour.ProgramCount -= 1
                                 Me.Controls.Remove(B)
@@ -596,8 +595,8 @@ Public Class Window_Manager
                 End Select
 
 
-                ' btn may already be gone from Controls if it was on the current desktop. Exit Sub
-                ' limits each tick to one removal.
+                ' btn is already gone from Controls when a desktop's list held it. Exit Sub limits
+                ' each tick to one removal.
                 Me.Controls.Remove(btn)
                 Exit Sub
 

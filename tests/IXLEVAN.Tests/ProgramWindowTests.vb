@@ -56,6 +56,43 @@ Public Class ProgramWindowTests
         Assert.Equal(10, desktop.DesktopOne.DynamicControls(0).Top)
     End Sub
 
+    <Fact>
+    Public Sub An_ended_program_leaves_its_own_desktop_behind_a_running_one_and_a_click_drops_a_windowless_one()
+        Fresh()
+        Dim desktop = Forms.Window_Manager
+        Dim run = Sub(command As String)
+                      Open(desktop.RunProgramToolStripMenuItem)
+                      Forms.RunApp.TextBox1.Text = command
+                      Tick(Forms.RunApp, "Label1_Click")
+                      Tick(Forms.Init, "Process_Timer_Tick")
+                  End Sub
+        ' The command "sleep" ends at once, but this sleep keeps a process of that name running.
+        Dim running = Diagnostics.Process.Start("sleep", "30")
+        Try
+            run("sleep")
+            Dim kept As Button = Assert.Single(desktop.DesktopOne.DynamicControls.Cast(Of Button))
+            desktop.DesktopTwoToolStripMenuItem.PerformClick()
+            run("sleep 0.2")
+            Dim ended As Button = Assert.Single(desktop.DesktopTwo.DynamicControls.Cast(Of Button))
+            desktop.DesktopOneToolStripMenuItem.PerformClick()
+
+            Tick(desktop, "ExistingAppTimer_Tick")
+            Assert.Empty(desktop.DesktopTwo.DynamicControls)
+            Assert.Equal(0, desktop.DesktopTwo.ProgramCount)
+            Assert.DoesNotContain(ended, desktop.Controls.Cast(Of Control))
+            Assert.Same(kept, Assert.Single(desktop.DesktopOne.DynamicControls.Cast(Of Button)))
+
+            ' Mono gives no window handle, so the click finds no window to bring up.
+            kept.PerformClick()
+            Assert.Empty(desktop.DesktopOne.DynamicControls)
+            Assert.Equal(0, desktop.DesktopOne.ProgramCount)
+            Assert.Empty(desktop.Desktop.DynamicControls)
+            Assert.DoesNotContain(kept, desktop.Controls.Cast(Of Control))
+        Finally
+            running.Kill()
+        End Try
+    End Sub
+
     ''' <summary>
     ''' Logs in with the default credentials and returns the message boxes that the login showed.
     ''' </summary>
