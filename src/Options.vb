@@ -46,7 +46,7 @@ Public Class Options
 
         ElseIf My.Settings.ID_Select = "Default" Then
 
-            If LoginForm1.Usernom = "Admin" And LoginForm1.Passwd = My.Settings.password Then
+            If LoginForm1.Usernom = "Admin" And PasswordMatches(LoginForm1.Passwd, My.Settings.password) Then
                 Authority.Text = "Administrator: Admin" & vbNewLine & "Authentication Type: Default"
             Else
                 MsgBox("Invalid Credentials.", vbExclamation, "Security")
@@ -250,7 +250,11 @@ Public Class Options
 
             tb_Password.Visible = True
             lbl_Passwd.Visible = True
-            My.Settings.password = tb_Password.Text
+            ' The box holds the stored hash until a new password is typed, and an unchanged hash
+            ' is kept. Any other text, or a password stored before hashing, is hashed.
+            If tb_Password.Text <> My.Settings.password Or Not My.Settings.password.StartsWith(HashPrefix) Then
+                My.Settings.password = HashPassword(tb_Password.Text)
+            End If
 
         Else
             MsgBox("Error 103 occurred.", vbInformation, "Error 103")
@@ -260,6 +264,27 @@ Public Class Options
         MsgBox("Options Stored")
 
     End Sub
+
+    ''' <summary>
+    ''' The default password is stored as "PBKDF2$salt$hash": a random salt and the PBKDF2 hash of
+    ''' the password, both Base64. A value without the prefix is a password stored before hashing,
+    ''' such as the empty default, and is compared as it is stored.
+    ''' </summary>
+    Private Const HashPrefix As String = "PBKDF2$"
+
+    Private Shared Function HashPassword(ByVal Password As String, Optional ByVal Salt() As Byte = Nothing) As String
+        ' With no salt given, a new random one of 16 bytes is made.
+        Using Hasher As System.Security.Cryptography.Rfc2898DeriveBytes = If(Salt Is Nothing,
+                New System.Security.Cryptography.Rfc2898DeriveBytes(Password, 16, 10000),
+                New System.Security.Cryptography.Rfc2898DeriveBytes(Password, Salt, 10000))
+            Return HashPrefix & Convert.ToBase64String(Hasher.Salt) & "$" & Convert.ToBase64String(Hasher.GetBytes(32))
+        End Using
+    End Function
+
+    Private Shared Function PasswordMatches(ByVal Password As String, ByVal Stored As String) As Boolean
+        If Not Stored.StartsWith(HashPrefix) Then Return Password = Stored
+        Return HashPassword(Password, Convert.FromBase64String(Stored.Split("$"c)(1))) = Stored
+    End Function
 #End Region
 
 #Region "Wan Options"

@@ -128,7 +128,7 @@ Public Class ProgramWindowTests
         Answering(DialogResult.OK, Sub() options.Button4.PerformClick())
         Assert.True(settings.LAN_Test)
         Assert.True(settings.LAN_BOOT_RESET)
-        Assert.Equal("secret", settings.password)
+        Assert.DoesNotContain("secret", settings.password)
 
         options.LAN_Test.Checked = False
         Assert.False(options.LAN_Test2.Checked)
@@ -149,6 +149,13 @@ Public Class ProgramWindowTests
             Tick(options, "Animation_Hide_Tick")
         End While
         Assert.Equal(200, options.Height)
+
+        ' The new password logs in, and a save that leaves the box as it was keeps it.
+        Dim stored = settings.password
+        options.Close()
+        Assert.Empty(Login("secret"))
+        Answering(DialogResult.OK, Sub() Forms.Options.Button4.PerformClick())
+        Assert.Equal(stored, settings.password)
     End Sub
 
     <Fact>
