@@ -7,17 +7,17 @@ Public Class FileBrowser
     Private Desktop As New Desktop
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ' All buttons named FileBrowser come off the form first, so a new grid replaces the one
-        ' shown instead of stacking on it.
+        ' All buttons named FileBrowser come off the form and the list and are disposed first, so a
+        ' new grid replaces the one shown instead of stacking on it.
         For Each btn As Button In Desktop.DynamicControls
             If btn.Name = "FileBrowser" Then
                 Me.Controls.Remove(btn)
+                btn.Dispose()
             End If
         Next
-        For Each btn As Button In Desktop.DynamicControls
+        For Each btn As Button In Desktop.DynamicControls.ToArray()
             If btn.Name = "FileBrowser" Then
                 Desktop.DynamicControls.Remove(btn)
-                Exit For
             End If
         Next
 
@@ -60,12 +60,12 @@ Public Class FileBrowser
         For Each btn As Button In Desktop.DynamicControls
             If btn.Name = "FileBrowser" Then
                 Me.Controls.Remove(btn)
+                btn.Dispose()
             End If
         Next
-        For Each btn As Button In Desktop.DynamicControls
+        For Each btn As Button In Desktop.DynamicControls.ToArray()
             If btn.Name = "FileBrowser" Then
                 Desktop.DynamicControls.Remove(btn)
-                Exit For
             End If
         Next
 
