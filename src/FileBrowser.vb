@@ -29,8 +29,8 @@ Public Class FileBrowser
         Dim objDirectories As New IO.DirectoryInfo(allpathlocation & "\Programs")
         Dim objDirectory As IO.DirectoryInfo
         '### Filebrowser Interface system  ###
-        Dim Y4Desktop As Integer = 140
-        Dim X4desktop As Integer = 17
+        Dim X4Desktop As Integer = 140
+        Dim Y4Desktop As Integer = 17
         'INIT AMBIANCE FILEBROWSER FOR STARTMENU FILES IN DESKTOP
         For Each objDirectory In objDirectories.GetDirectories
 
@@ -39,16 +39,15 @@ Public Class FileBrowser
             Button.BackgroundImageLayout = ImageLayout.Zoom
             Button.Text = objDirectory.Name
             Button.Name = "FileBrowser"
-            ' Y4Desktop is the x coordinate and X4desktop the y. Rows sit at y 17, 167, 317 and
-            ' 467; when y would reach 617 it wraps to 17 and x moves from 140 to 290. AutoScroll
-            ' reaches rows past the 376 high client area.
-            Button.Location = New Point(Y4Desktop, X4desktop)
+            ' Rows sit at y 17, 167, 317 and 467; when y would reach 617 it wraps to 17 and x moves
+            ' from 140 to 290. AutoScroll reaches rows past the 376 high client area.
+            Button.Location = New Point(X4Desktop, Y4Desktop)
             Button.Size = New Size(120, 100)
             Me.Controls.Add(Button)
-            X4desktop += 150
-            If X4desktop >= 550 Then
-                X4desktop = 17
-                Y4Desktop += 150
+            Y4Desktop += 150
+            If Y4Desktop >= 550 Then
+                Y4Desktop = 17
+                X4Desktop += 150
             End If
             Desktop.DynamicControls.Add(Button)
         Next
@@ -73,25 +72,25 @@ Public Class FileBrowser
         Dim uproflocation As String = Environment.GetEnvironmentVariable("USERPROFILE") & "\Desktop"
         Dim allpathlocation As String = Environment.GetEnvironmentVariable("ALLUSERSPROFILE") & "\Start Menu"
         Dim objDirectories As New IO.DirectoryInfo(uproflocation)
-        Dim objDirectory As IO.FileInfo
+        Dim objFile As IO.FileInfo
 
         '### Filebrowser Interface system  ###
-        Dim Y4Desktop As Integer = 140
-        Dim X4desktop As Integer = 17
+        Dim X4Desktop As Integer = 140
+        Dim Y4Desktop As Integer = 17
         'INIT AMBIANCE FILEBROWSER FOR DESKTOP FILES
-        For Each objDirectory In objDirectories.GetFiles
+        For Each objFile In objDirectories.GetFiles
 
             Dim Button As New Button
             Button.BackgroundImage = My.Resources.Anonymous_Architetto____Dossier
-            Button.Text = objDirectory.Name
+            Button.Text = objFile.Name
             Button.Name = "FileBrowser"
-            Button.Location = New Point(Y4Desktop, X4desktop)
+            Button.Location = New Point(X4Desktop, Y4Desktop)
             Button.Size = New Size(120, 100)
             Me.Controls.Add(Button)
-            X4desktop += 150
-            If X4desktop >= 550 Then
-                X4desktop = 17
-                Y4Desktop += 150
+            Y4Desktop += 150
+            If Y4Desktop >= 550 Then
+                Y4Desktop = 17
+                X4Desktop += 150
             End If
             Desktop.DynamicControls.Add(Button)
         Next
