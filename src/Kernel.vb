@@ -37,18 +37,16 @@
         ' up "notepad". GetProcessesByName takes names without the extension. Without a dot, the
         ' whole string is used.
         Dim FormArray() As String = FormName.Split(".")
-        Dim _NewProc As New System.Diagnostics.Process
-        Dim _NewProc1 As System.Diagnostics.Process = Nothing
-        For Each _NewProc In System.Diagnostics.Process.GetProcessesByName(FormArray(0))
+        Dim _WindowProc As System.Diagnostics.Process = Nothing
+        For Each _NewProc As System.Diagnostics.Process In System.Diagnostics.Process.GetProcessesByName(FormArray(0))
             ' Processes with an empty window title are skipped. When several match, the last one
             ' enumerated wins.
-            If _NewProc.MainWindowTitle.Length > 0 Then _NewProc1 = _NewProc
+            If _NewProc.MainWindowTitle.Length > 0 Then _WindowProc = _NewProc
         Next
 
         Dim vMainWindowHandle As IntPtr = IntPtr.Zero
-        If _NewProc1 IsNot Nothing Then vMainWindowHandle = _NewProc1.MainWindowHandle
-        Dim vISNULL As IntPtr = IntPtr.Zero
-        If Not vISNULL.Equals(vMainWindowHandle) Then
+        If _WindowProc IsNot Nothing Then vMainWindowHandle = _WindowProc.MainWindowHandle
+        If Not IntPtr.Zero.Equals(vMainWindowHandle) Then
             ' SHOWNORMAL restores a minimized or maximized window to its normal size before it is
             ' brought to the foreground.
             Win32Helper.ShowWindow(vMainWindowHandle, SHOWNORMAL)
@@ -164,13 +162,13 @@
     ''' </summary>
     Public Sub Existing_Window_Alt(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-        Dim _Button As Boolean
+        Dim _Shown As Boolean
         Select Case Window_Manager.Desktop.CurrentDesktop
             Case 1
-                _Button = MaxWindow(sender.Text)
+                _Shown = MaxWindow(sender.Text)
                 ' Every button on the current desktop with the same text is marked Azure, not only
                 ' the sender.
-                If _Button = True Then
+                If _Shown = True Then
                     For Each _btns As Button In Window_Manager.DesktopOne.DynamicControls
                         If _btns.Text = sender.Text Then
                             _btns.BackColor = Color.Azure
@@ -190,8 +188,8 @@
                     Next
                 End If
             Case 2
-                _Button = MaxWindow(sender.Text)
-                If _Button = True Then
+                _Shown = MaxWindow(sender.Text)
+                If _Shown = True Then
                     For Each _btns As Button In Window_Manager.DesktopTwo.DynamicControls
                         If _btns.Text = sender.Text Then
                             _btns.BackColor = Color.Azure
@@ -209,8 +207,8 @@
                     Next
                 End If
             Case 3
-                _Button = MaxWindow(sender.Text)
-                If _Button = True Then
+                _Shown = MaxWindow(sender.Text)
+                If _Shown = True Then
                     For Each _btns As Button In Window_Manager.DesktopThree.DynamicControls
                         If _btns.Text = sender.Text Then
                             _btns.BackColor = Color.Azure
@@ -228,8 +226,8 @@
                     Next
                 End If
             Case 4
-                _Button = MaxWindow(sender.Text)
-                If _Button = True Then
+                _Shown = MaxWindow(sender.Text)
+                If _Shown = True Then
                     For Each _btns As Button In Window_Manager.DesktopFour.DynamicControls
                         If _btns.Text = sender.Text Then
                             _btns.BackColor = Color.Azure
@@ -255,9 +253,9 @@
     ''' </summary>
     Public Sub OpenForm(ByVal FormName As String)
 
-        For Each _newProc As Process In Init.Process_Manager.Processes
+        For Each _newproc As Process In Init.Process_Manager.Processes
 
-            If _newProc.Form.Name = FormName Then
+            If _newproc.Form.Name = FormName Then
                 Dim _Btn As New Button
                 ' The button takes the form's Name. Ping_Window and Window_Closing pair a button
                 ' with its form only through this name, and they act on every button and form that
@@ -345,11 +343,11 @@
                 _Btn.Text = _newproc.Form.Text
                 Window_Manager.Controls.Add(_Btn)
                 Window_Manager.Desktop.DynamicControls.Add(_Btn)
-                _newProc.Form.Show()
+                _newproc.Form.Show()
                 ' The form is shown, so its button is Azure, as Ping_Window and AlternateDesktop expect.
                 _Btn.BackColor = Color.Azure
                 ' Handling Closing lets the button column close up when the form closes.
-                AddHandler _newProc.Form.Closing, AddressOf Window_Closing
+                AddHandler _newproc.Form.Closing, AddressOf Window_Closing
                 AddHandler _Btn.Click, AddressOf Ping_Window
 
                 Init.Process_Manager.Processes.Remove(_newproc)
@@ -491,8 +489,8 @@ RetryAnother:
         For Each _btn As System.Windows.Forms.Button In Window_Manager.Desktop.DynamicControls
             ' A clash restarts the draw and rescans every button. The loop ends only when an
             ' unused number comes up.
-            If _btn.Name = _RandomNumber.ToString Then : GoTo RetryAnother
-
+            If _btn.Name = _RandomNumber.ToString Then
+                GoTo RetryAnother
             End If
         Next
         Return _RandomNumber
