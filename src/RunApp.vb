@@ -3,9 +3,7 @@ Public Class RunApp
 
 
     Private Sub Label1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label1.Click
-        Dim tmp As String
-        tmp = TextBox1.Text
-        Dim strArr As String() = tmp.Split(New Char() {"."c})
+        Dim strArr As String() = TextBox1.Text.Split(New Char() {"."c})
         ' Only text before the first dot is compared, ignoring case, so "EXPLORER.exe" also asks.
         If String.Compare("explorer", strArr(0), True) = 0 Then
             If MsgBox("Are you sure you want to run explorer?", MsgBoxStyle.YesNo, "CEK assistance") = MsgBoxResult.No Then
