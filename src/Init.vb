@@ -50,7 +50,7 @@ Public Class Init
                 txt_INIT.AppendText("Checking for Internet connectivity..." & vbNewLine)
                 ' A result of 1 means available, 0 means not available and 11 is reported as an
                 ' error. Any other value prints nothing and still moves on.
-                Dim LAN_TEST_Result As Integer = CInt(GetInternetState.main())
+                Dim LAN_TEST_Result As Integer = GetInternetState.main()
                 If LAN_TEST_Result = 1 Then
                     txt_INIT.AppendText("Internet Available." & vbNewLine)
                 ElseIf LAN_TEST_Result = 0 Then
