@@ -17,24 +17,24 @@ Public Class Options
 
             Dim Sysid As System.Security.Principal.WindowsIdentity
             Dim SysPrincipal As System.Security.Principal.WindowsPrincipal
-            Dim oceinfo() As String
+            Dim SysidParts() As String
             Dim ai_id As String
             Sysid = WindowsIdentity.GetCurrent()
             SysPrincipal = New WindowsPrincipal(Sysid)
             If (SysPrincipal.IsInRole("BUILTIN\Administrators")) Then
 
-                oceinfo = Sysid.Name.Split("\"c)
+                SysidParts = Sysid.Name.Split("\"c)
                 ai_id = AppDomain.CurrentDomain.ToString
-                Authority.Text = "Administrator: " & oceinfo(1) & vbNewLine & "Computer: " & oceinfo(0) & vbNewLine & "Domain: " & ai_id
+                Authority.Text = "Administrator: " & SysidParts(1) & vbNewLine & "Computer: " & SysidParts(0) & vbNewLine & "Domain: " & ai_id
 
                 Sysid.Dispose()
 
             Else
 
 
-                oceinfo = Sysid.Name.Split("\"c)
+                SysidParts = Sysid.Name.Split("\"c)
                 ai_id = AppDomain.CurrentDomain.ToString
-                Authority.Text = "User: " & oceinfo(1) & vbNewLine & "Computer: " & oceinfo(0) & vbNewLine & "Domain: " & ai_id
+                Authority.Text = "User: " & SysidParts(1) & vbNewLine & "Computer: " & SysidParts(0) & vbNewLine & "Domain: " & ai_id
 
             End If
 
