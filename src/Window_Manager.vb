@@ -282,10 +282,10 @@ Public Class Window_Manager
     Private Sub ExitToolStripMenuItem_Click_1(ByVal sender As Object, ByVal e As EventArgs) Handles ExitToolStripMenuItem.Click
         Dim regKey As Microsoft.Win32.RegistryKey
 
-        Dim myString As String
+        Dim ShellValue As String
         Try
             regKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion\WinLogon", True)
-            myString = regKey.GetValue("Shell")
+            ShellValue = regKey.GetValue("Shell")
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Critical, "Registry Error")
             Exit Sub
@@ -293,7 +293,7 @@ Public Class Window_Manager
 
         ' Exact, case-sensitive match. Any other value, including a missing one, counts as
         ' altered: ixlevan.exe is written back and the logoff still happens.
-        If myString = "ixlevan.exe" Then
+        If ShellValue = "ixlevan.exe" Then
             regKey.SetValue("Shell", "explorer.exe")
         Else
             MsgBox("Registry has been altered", MsgBoxStyle.Critical, "Error #901")
