@@ -18,14 +18,14 @@ Public Class Options
             Dim Sysid As System.Security.Principal.WindowsIdentity
             Dim SysPrincipal As System.Security.Principal.WindowsPrincipal
             Dim SysidParts() As String
-            Dim ai_id As String
+            Dim AppDomainText As String
             Sysid = WindowsIdentity.GetCurrent()
             SysPrincipal = New WindowsPrincipal(Sysid)
             If (SysPrincipal.IsInRole("BUILTIN\Administrators")) Then
 
                 SysidParts = Sysid.Name.Split("\"c)
-                ai_id = AppDomain.CurrentDomain.ToString
-                Authority.Text = "Administrator: " & SysidParts(1) & vbNewLine & "Computer: " & SysidParts(0) & vbNewLine & "Domain: " & ai_id
+                AppDomainText = AppDomain.CurrentDomain.ToString
+                Authority.Text = "Administrator: " & SysidParts(1) & vbNewLine & "Computer: " & SysidParts(0) & vbNewLine & "Domain: " & AppDomainText
 
                 Sysid.Dispose()
 
@@ -33,8 +33,8 @@ Public Class Options
 
 
                 SysidParts = Sysid.Name.Split("\"c)
-                ai_id = AppDomain.CurrentDomain.ToString
-                Authority.Text = "User: " & SysidParts(1) & vbNewLine & "Computer: " & SysidParts(0) & vbNewLine & "Domain: " & ai_id
+                AppDomainText = AppDomain.CurrentDomain.ToString
+                Authority.Text = "User: " & SysidParts(1) & vbNewLine & "Computer: " & SysidParts(0) & vbNewLine & "Domain: " & AppDomainText
 
             End If
 
