@@ -9,14 +9,10 @@ Public Class FileBrowser
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' All buttons named FileBrowser come off the form and the list and are disposed first, so a
         ' new grid replaces the one shown instead of stacking on it.
-        For Each btn As Button In Desktop.DynamicControls
+        For Each btn As Button In Desktop.DynamicControls.ToArray()
             If btn.Name = "FileBrowser" Then
                 Me.Controls.Remove(btn)
                 btn.Dispose()
-            End If
-        Next
-        For Each btn As Button In Desktop.DynamicControls.ToArray()
-            If btn.Name = "FileBrowser" Then
                 Desktop.DynamicControls.Remove(btn)
             End If
         Next
@@ -56,14 +52,10 @@ Public Class FileBrowser
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        For Each btn As Button In Desktop.DynamicControls
+        For Each btn As Button In Desktop.DynamicControls.ToArray()
             If btn.Name = "FileBrowser" Then
                 Me.Controls.Remove(btn)
                 btn.Dispose()
-            End If
-        Next
-        For Each btn As Button In Desktop.DynamicControls.ToArray()
-            If btn.Name = "FileBrowser" Then
                 Desktop.DynamicControls.Remove(btn)
             End If
         Next
